@@ -28,19 +28,20 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        ''' <summary>The Data Source of the connection string, as it is written.</summary>
+        ''' <summary>The Data Source of the connection string, with Windows backslashes turned into this machine's slashes.</summary>
         Public ReadOnly Property DataSource As String
             Get
                 Dim partes As New DbConnectionStringBuilder() With {.ConnectionString = _cadena}
                 Dim origen As Object = Nothing
-                If partes.TryGetValue("Data Source", origen) Then Return CStr(origen)
+                If partes.TryGetValue("Data Source", origen) Then Return CStr(origen).Replace("\", "/")
                 Return ""
             End Get
         End Property
 
+        ''' <summary>An Access file has no catalog: its name is empty, as OLE DB gives it.</summary>
         Public ReadOnly Property Database As String
             Get
-                Return IO.Path.GetFileNameWithoutExtension(DataSource.Replace("\", "/"))
+                Return ""
             End Get
         End Property
 
@@ -56,9 +57,8 @@ Namespace Global.System.Data.OleDb
             If ruta.StartsWith("|DataDirectory|", StringComparison.OrdinalIgnoreCase) Then
                 Dim carpeta As Object = AppDomain.CurrentDomain.GetData("DataDirectory")
                 If carpeta Is Nothing Then carpeta = AppDomain.CurrentDomain.BaseDirectory
-                ruta = IO.Path.Combine(CStr(carpeta), ruta.Substring("|DataDirectory|".Length).TrimStart("\"c, "/"c))
+                ruta = IO.Path.Combine(CStr(carpeta), ruta.Substring("|DataDirectory|".Length).TrimStart("/"c))
             End If
-            ruta = ruta.Replace("\", "/")
             If Not IO.File.Exists(ruta) Then Throw New IO.FileNotFoundException("No se encuentra la base de datos " & ruta, ruta)
             ' WAL lets one connection write while another one has a reader open on the same file.
             Sqlite = New SqliteConnection("Data Source=" & ruta & ";Journal Mode=WAL;Default Timeout=30")

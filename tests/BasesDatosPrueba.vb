@@ -24,7 +24,8 @@ Public Module BasesDatosPrueba
     Public Function CrearBD(carpeta As String, archivo As String, esquema As String) As OleDbConnection
         Dim ruta As String = Path.Combine(carpeta, archivo)
         File.WriteAllBytes(ruta, New Byte() {})
-        Dim conexion As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ruta)
+        ' Written with a backslash, as the programs write their paths.
+        Dim conexion As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & carpeta & "\" & archivo)
         Grabar(conexion, File.ReadAllText(Path.Combine(Raiz(), "datos", esquema)))
         conexion.Close()
         Return conexion

@@ -263,9 +263,9 @@ Public Class frmPrincipal
 
     Public Function obtenerNombreBD() As String
         Dim nombre As String = ""
-        nombre = Split(System.IO.Path.GetFileName(cn.DataSource), "")(0)
+        nombre = Split(System.IO.Path.GetFileName(cn.DataSource), ".")(0)
 
-        If LCase(cn.ConnectionString).Contains("") Or LCase(cn.ConnectionString).Contains("") Then nombre = cn.Database
+        If LCase(cn.ConnectionString).Contains("sql server") Or LCase(cn.ConnectionString).Contains("mssql") Then nombre = cn.Database
 
         ' Upper-cased because NombreComercial and RestriccionesXPrograma compare against
         ' upper-case names.
@@ -277,15 +277,15 @@ Public Class frmPrincipal
         disco = ""
         procesador = ""
 
-        Dim cadenaConexion As String = "" & Application.StartupPath & ""
+        Dim cadenaConexion As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Configuracion.accdb"
         Dim conexionLocal As New OleDbConnection(cadenaConexion)
         conexionLocal.Open()
 
         Dim conexLocal As New UtilidadesNet.ConexionNet(conexionLocal)
-        Dim dtDatos As DataTableReader = conexLocal.ConsultaBD_DataTableReader("")
+        Dim dtDatos As DataTableReader = conexLocal.ConsultaBD_DataTableReader("SELECT * FROM t_bd_backup")
         If dtDatos.Read Then
-            disco = CStr(dtDatos.Item(""))
-            procesador = CStr(dtDatos.Item(""))
+            disco = CStr(dtDatos.Item("disco"))
+            procesador = CStr(dtDatos.Item("procesador"))
         End If
 
         conexionLocal.Close()

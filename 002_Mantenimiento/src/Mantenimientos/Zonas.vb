@@ -1,0 +1,16 @@
+Imports System.Data.OleDb
+
+Namespace Zonas
+
+    ''' <summary>The zones: the rows of t_zonas.</summary>
+    Public Class frmPrincipal
+        Inherits frmMantenimiento
+
+        Public Shared ReadOnly Property Instance(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String) As frmPrincipal
+            Get
+                Return Abrir(Of frmPrincipal)(conexion, disco, proc, "t_zonas")
+            End Get
+        End Property
+    End Class
+
+End Namespace
