@@ -9,12 +9,10 @@ Namespace Global.DisenoTicket
     ''' </summary>
     Public Class Imprimir
         Private ReadOnly _conexionNet As ConexionNet
-        Private ReadOnly _rutaBD As String
         Private ReadOnly _numDecimales As Integer
 
         Public Sub New(conexionNet As ConexionNet, rutaBD As String, numDecimales As Integer)
             _conexionNet = conexionNet
-            _rutaBD = rutaBD
             _numDecimales = numDecimales
         End Sub
 

@@ -39,7 +39,7 @@ Namespace Global.UtilidadesNet
         ''' Inserts one row. valores holds "campo=valor," pairs with the values as they are, unquoted;
         ''' they go in as parameters.
         ''' </summary>
-        Public Function Insert_BD_Local(tabla As String, valores As String, clave As String, comprobar As Boolean, condicion As String) As Integer
+        Public Function Insert_BD_Local(tabla As String, valores As String, argumento3 As String, argumento4 As Boolean, argumento5 As String) As Integer
             Dim campos As New List(Of String)
             Dim datos As New List(Of Object)
             SepararValores(valores, campos, datos)
@@ -48,7 +48,7 @@ Namespace Global.UtilidadesNet
         End Function
 
         ''' <summary>Updates the rows that meet condicion with the "campo=valor," pairs of valores.</summary>
-        Public Function Update_BD_Local(tabla As String, valores As String, clave As String, comprobar As Boolean, condicion As String) As Integer
+        Public Function Update_BD_Local(tabla As String, valores As String, argumento3 As String, argumento4 As Boolean, condicion As String) As Integer
             Dim campos As New List(Of String)
             Dim datos As New List(Of Object)
             SepararValores(valores, campos, datos)

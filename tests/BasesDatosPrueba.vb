@@ -46,10 +46,6 @@ Public Module BasesDatosPrueba
         Return objeto.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(objeto, argumentos)
     End Function
 
-    Public Sub Asignar(objeto As Object, campo As String, valor As Object)
-        objeto.GetType().GetField(campo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(objeto, valor)
-    End Sub
-
     ''' <summary>Starts a built program with mono from a copy of its folder with fresh databases, and says whether it is still up after some seconds.</summary>
     Public Function SigueArrancado(programa As String, argumentos As String, bases As String()) As Boolean
         Dim carpeta As String = CarpetaNueva()

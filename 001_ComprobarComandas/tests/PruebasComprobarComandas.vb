@@ -44,11 +44,13 @@ Public Class PruebasComprobarComandas
         Llamar(frm, "Timer1_Tick", frm, EventArgs.Empty)
         Assert.Equal(True, Leer(cn, "SELECT ConsultarComandas FROM t_terminales"))
 
+        ' A tick a minute: the first 15 clear it, the 16th has counted 15 minutes.
         Grabar(cn, "DELETE FROM bDCentral")
-        Llamar(frm, "Timer1_Tick", frm, EventArgs.Empty)
+        For minuto As Integer = 1 To 15
+            Llamar(frm, "Timer1_Tick", frm, EventArgs.Empty)
+        Next
         Assert.Equal(False, Leer(cn, "SELECT ConsultarComandas FROM t_terminales"))
 
-        Asignar(frm, "contadorTiempo", 15L * 60000)
         Llamar(frm, "Timer1_Tick", frm, EventArgs.Empty)
         Assert.Equal(True, Leer(cn, "SELECT ConsultarComandas FROM t_terminales"))
     End Sub
