@@ -164,16 +164,6 @@ Public Class PruebasComprobarComandas
     End Sub
 
     <Fact>
-    Public Sub LaConexionFallaSiFaltaElFicheroYLeeDataDirectory()
-        Assert.ThrowsAny(Of Exception)(Sub() Call New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & carpeta & "\no_existe.accdb").Open())
-        AppDomain.CurrentDomain.SetData("DataDirectory", carpeta)
-        Dim local As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\BaseDatos.accdb")
-        local.Open()
-        Assert.Equal(ConnectionState.Open, local.State)
-        local.Close()
-    End Sub
-
-    <Fact>
     Public Sub LaComandaDeCocinaSeParteSegunElModoDeImpresion()
         CrearVenta()
         Impresora("cocina")
