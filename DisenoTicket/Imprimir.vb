@@ -45,7 +45,7 @@ Namespace Global.DisenoTicket
 
             Dim comandas As New List(Of String)
             Dim todas As String = ""
-            Dim lector As DataTableReader = _conexionNet.ConsultaBD_DataTableReader("SELECT numLinea, articulo, unidades - unidadesPrepara AS pendientes FROM t_linVentasMesas WHERE numVenta=? AND unidades<>unidadesPrepara", numVenta)
+            Dim lector As DataTableReader = _conexionNet.ConsultaBD_DataTableReader("SELECT articulo, unidades - unidadesPrepara AS pendientes FROM t_linVentasMesas WHERE numVenta=? AND unidades<>unidadesPrepara", numVenta)
             While lector.Read()
                 If comandaBolsaIndividual Then
                     For unidad As Integer = 1 To lector("pendientes")
