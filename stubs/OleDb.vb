@@ -8,7 +8,7 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
         Friend Sqlite As SqliteConnection
-        Private _cadena As String
+        Private ReadOnly _cadena As String
 
         Shared Sub New()
             SqliteFunction.RegisterFunction(GetType(FuncionNow))
@@ -19,13 +19,10 @@ Namespace Global.System.Data.OleDb
             _cadena = cadena
         End Sub
 
-        Public Property ConnectionString As String
+        Public ReadOnly Property ConnectionString As String
             Get
                 Return _cadena
             End Get
-            Set(value As String)
-                _cadena = value
-            End Set
         End Property
 
         ''' <summary>The Data Source of the connection string, with Windows backslashes turned into this machine's slashes.</summary>
