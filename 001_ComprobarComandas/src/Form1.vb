@@ -107,8 +107,9 @@ Public Class Form1
     Function EjecutarConsulta(consulta As String) As Boolean
         Dim resultadoDevolver As Boolean
         EjecutarConsulta = Nothing
+        Dim conexionLocal As OleDbConnection = Nothing
         Try
-            Dim conexionLocal As OleDbConnection = ObtenerConexionLocal()
+            conexionLocal = ObtenerConexionLocal()
             If conexionLocal.State = ConnectionState.Open Then
                 Dim comando As New OleDbCommand
                 Dim orden As String = ""
@@ -126,6 +127,8 @@ Public Class Form1
             conexionLocal = Nothing
         Catch ex As Exception
             Dim msgrt As Microsoft.VisualBasic.MsgBoxResult = MsgBox(ex.ToString)
+        Finally
+            If conexionLocal IsNot Nothing Then conexionLocal.Close()
         End Try
 
     End Function
@@ -148,39 +151,45 @@ Public Class Form1
         If con IsNot Nothing AndAlso con.State = ConnectionState.Open Then
             Dim comando As New OleDbCommand
             Dim consulta As String
-            Dim lector As OleDbDataReader
-            Dim _reader As DataTableReader = _conexionNet.ConsultaBD_DataTableReader("Select * from t_consultaComandas where Terminal='SERVIDOR'")
-            While _reader.Read()
-                Dim tipoAccion As String = IIf(IsDBNull(_reader("tipoAccion")), "", _reader("tipoAccion"))
-                Dim imprimirCocina As String = IIf(IsDBNull(_reader("imprimirCocina")), "", _reader("imprimirCocina"))
-                consulta = "Select * from t_consultaComandas where Terminal='" & tipoAccion & "' and imprimirCocina='" & imprimirCocina & "' and Terminal='" & _disco & _procesador & "'"
-                comando = New OleDbCommand(consulta, con)
-                lector = comando.ExecuteReader
-                While lector.Read
-                    Dim sqls As String = ""
+            Dim lector As OleDbDataReader = Nothing
+            Try
+                Dim _reader As DataTableReader = _conexionNet.ConsultaBD_DataTableReader("Select * from t_consultaComandas where Terminal='SERVIDOR'")
+                While _reader.Read()
+                    Dim tipoAccion As String = IIf(IsDBNull(_reader("tipoAccion")), "", _reader("tipoAccion"))
+                    Dim imprimirCocina As String = IIf(IsDBNull(_reader("imprimirCocina")), "", _reader("imprimirCocina"))
+                    consulta = "Select * from t_consultaComandas where tipoAccion='" & tipoAccion & "' and imprimirCocina='" & imprimirCocina & "' and Terminal='" & _disco & _procesador & "'"
+                    comando = New OleDbCommand(consulta, con)
+                    lector = comando.ExecuteReader
+                    While lector.Read
+                        Dim sqls As String = ""
 
-                    If Not IsDBNull(lector("sql")) Then
-                        sqls = CStr(lector("sql"))
-                        If sqls.Length > 1 Then
-                            Dim itemsSql() As String = sqls.Split("|")
-                            For Each iSql In itemsSql
-                                Dim nRecs As Integer = _conexionNet.GrabacionBD(iSql)
-                            Next
-                            Dim gbr As Boolean = EjecutarConsulta("Delete from t_consultaComandas where Terminal='" & tipoAccion & "' and imprimirCocina='" & imprimirCocina & "'")
-                            ActualizarDetalleFacturaTemp()
-                            ActualizarCabeceraFacturaTemp()
-                            obtenerDatosPedido()
-                            imprimirPreticket()
-                            contadorTiempo = 0
+                        If Not IsDBNull(lector("sql")) Then
+                            sqls = CStr(lector("sql"))
+                            If sqls.Length > 1 Then
+                                Dim itemsSql() As String = sqls.Split("|")
+                                For Each iSql In itemsSql
+                                    Dim nRecs As Integer = _conexionNet.GrabacionBD(iSql)
+                                Next
+                                Dim gbr As Boolean = EjecutarConsulta("Delete from t_consultaComandas where tipoAccion='" & tipoAccion & "' and imprimirCocina='" & imprimirCocina & "'")
+                                ActualizarDetalleFacturaTemp()
+                                ActualizarCabeceraFacturaTemp()
+                                obtenerDatosPedido()
+                                imprimirPreticket()
+                                contadorTiempo = 0
+                            End If
                         End If
-                    End If
 
+                    End While
+                    lector.Close()
                 End While
-                lector.Close()
-            End While
-            _reader.Close()
-            comando.Dispose()
-            con.Close()
+                _reader.Close()
+            Catch ex As Exception
+                ComprobarPedidos = False
+            Finally
+                If lector IsNot Nothing Then lector.Close()
+                comando.Dispose()
+                con.Close()
+            End Try
         End If
 
     End Function
@@ -321,7 +330,7 @@ Public Class Form1
         calcularTotal = 0
         Dim _reader As DataTableReader = _conexionNet.ConsultaBD_DataTableReader("Select * from t_linVentasMesas where numVenta=" & numero)
         While _reader.Read
-            Dim res As Double = IIf(IsDBNull(_reader("precioUd")), 0, _reader("precioUd"))
+            Dim res As Double = IIf(IsDBNull(_reader("precioUd")), 0, _reader("precioUd")) * IIf(IsDBNull(_reader("unidades")), 0, _reader("unidades"))
             calcularTotal = calcularTotal + res
         End While
         _reader.Close()
@@ -341,7 +350,7 @@ Public Class Form1
                 Dim nset As String = "TOTAL=" & reader("total") & ","
                 nset = nset & "PRECIO_CON_IMPUESTO=" & reader("importe") & ","
                 nset = nset & "FECHA=" & Date.Now.ToShortDateString & ","
-                nset = nset & "HORA=" & Format(Date.Now, "hh:mm") & ","
+                nset = nset & "HORA=" & Format(Date.Now, "HH:mm") & ","
                 nset &= "TIPODEVOLUCION=0,"
                 nset &= "TERMINAR=0,"
                 nset = nset & "CodigoArticulo_Regalo=" & IIf(IsDBNull(reader("REGALO")), "", reader("REGALO")) & ","
@@ -361,7 +370,7 @@ Public Class Form1
                 strinsert = strinsert & "IMPORTE=" & reader("total") & ","
                 strinsert &= "PAGADO=0,"
                 strinsert &= "IMPRESO=0,"
-                strinsert = strinsert & "HORA=" & Format(Date.Now, "hh:mm") & ","
+                strinsert = strinsert & "HORA=" & Format(Date.Now, "HH:mm") & ","
                 strinsert = strinsert & "FORMAPAGO=" & reader("formaPago") & ","
                 strinsert = strinsert & "OBSERVACIONES=" & reader("observaciones") & ","
                 strinsert = strinsert & "TERMINAL=" & Terminal & ","
@@ -479,8 +488,8 @@ Public Class Form1
         procesador = ""
 
         Dim conexionLectura As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Configuracion.accdb"
+        Dim cnLectura As New OleDbConnection(conexionLectura)
         Try
-            Dim cnLectura As New OleDbConnection(conexionLectura)
             cnLectura.Open()
             Dim conexionConf As New ConexionNet(cnLectura)
 
@@ -489,8 +498,10 @@ Public Class Form1
                 disco = _reader("disco")
                 procesador = _reader("procesador")
             End If
-            cnLectura.Close()
         Catch ex As Exception
+            Dim msgrt As Microsoft.VisualBasic.MsgBoxResult = MsgBox(ex.ToString)
+        Finally
+            cnLectura.Close()
         End Try
     End Sub
 

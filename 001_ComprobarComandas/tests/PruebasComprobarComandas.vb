@@ -59,8 +59,9 @@ Public Class PruebasComprobarComandas
     Public Sub ComprobarPedidosAplicaLasOrdenesDelTerminalYLasBorra()
         Dim frm As Form1 = NuevoForm1()
         Grabar(cn, "INSERT INTO t_familia (codigo, zona) VALUES (1, 4)")
-        Grabar(cn, "INSERT INTO t_consultaComandas (Terminal, tipoAccion, imprimirCocina) VALUES ('SERVIDOR', ?, '1')", Terminal)
-        Grabar(cn, "INSERT INTO t_consultaComandas (Terminal, imprimirCocina, sql) VALUES (?, '1', ?)", Terminal, "UPDATE t_familia SET zona=7 WHERE codigo=1|INSERT INTO t_zonas (codigo, nombre) VALUES (9, 'Barra')")
+        ' The server's row names the action; the terminal's row holds its statements.
+        Grabar(cn, "INSERT INTO t_consultaComandas (Terminal, tipoAccion, imprimirCocina) VALUES ('SERVIDOR', 'comanda', '1')")
+        Grabar(cn, "INSERT INTO t_consultaComandas (Terminal, tipoAccion, imprimirCocina, sql) VALUES (?, 'comanda', '1', ?)", Terminal, "UPDATE t_familia SET zona=7 WHERE codigo=1|INSERT INTO t_zonas (codigo, nombre) VALUES (9, 'Barra')")
         Llamar(frm, "ComprobarPedidos")
         Assert.Equal(7L, Leer(cn, "SELECT zona FROM t_familia"))
         Assert.Equal("Barra", Leer(cn, "SELECT nombre FROM t_zonas WHERE codigo=9"))
@@ -86,14 +87,26 @@ Public Class PruebasComprobarComandas
     Public Sub ActualizarCabeceraFacturaTempInsertaYLuegoActualiza()
         Dim frm As Form1 = NuevoForm1()
         Grabar(cn, "INSERT INTO t_moviVentas_Detalle (numventa, codMesa, codSalon, empleado, total, importe, formaPago, observaciones) VALUES (5, 2, 3, 'Ana', 12.5, 12.5, 1, 'sin sal')")
-        frm.ActualizarCabeceraFacturaTemp()
-        Assert.Equal(12.5, Leer(cn, "SELECT IMPORTE FROM facturasTemp_Cabecera WHERE NUMVENTA=5"))
-        Assert.Equal("sin sal", Leer(cn, "SELECT OBSERVACIONES FROM facturasTemp_Cabecera"))
+        ' A sale in the afternoon: the clock is put in a zone where it is now 15 o'clock.
+        Dim zona As String = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", "Etc/GMT" & ((DateTime.UtcNow.Hour + 21) Mod 24 - 12).ToString("+0;-0"))
+        TimeZoneInfo.ClearCachedData()
+        Try
+            frm.ActualizarCabeceraFacturaTemp()
+            Assert.Equal(12.5, Leer(cn, "SELECT IMPORTE FROM facturasTemp_Cabecera WHERE NUMVENTA=5"))
+            Assert.Equal("sin sal", Leer(cn, "SELECT OBSERVACIONES FROM facturasTemp_Cabecera"))
+            Assert.StartsWith("15:", Leer(cn, "SELECT HORA FROM facturasTemp_Cabecera"))
 
-        Grabar(cn, "UPDATE t_moviVentas_Detalle SET total=20")
-        frm.ActualizarCabeceraFacturaTemp()
-        Assert.Equal(1L, Leer(cn, "SELECT COUNT(*) FROM facturasTemp_Cabecera"))
-        Assert.Equal(20.0, Leer(cn, "SELECT TOTAL FROM facturasTemp_Cabecera"))
+            Grabar(cn, "UPDATE t_moviVentas_Detalle SET total=20")
+            Grabar(cn, "UPDATE facturasTemp_Cabecera SET HORA=''")
+            frm.ActualizarCabeceraFacturaTemp()
+            Assert.Equal(1L, Leer(cn, "SELECT COUNT(*) FROM facturasTemp_Cabecera"))
+            Assert.Equal(20.0, Leer(cn, "SELECT TOTAL FROM facturasTemp_Cabecera"))
+            Assert.StartsWith("15:", Leer(cn, "SELECT HORA FROM facturasTemp_Cabecera"))
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zona)
+            TimeZoneInfo.ClearCachedData()
+        End Try
     End Sub
 
     <Fact>
@@ -133,11 +146,11 @@ Public Class PruebasComprobarComandas
     End Sub
 
     <Fact>
-    Public Sub CalcularTotalSumaLosPreciosConLosDecimalesDeLaConfiguracion()
+    Public Sub CalcularTotalSumaPrecioPorUnidadesConLosDecimalesDeLaConfiguracion()
         Dim frm As Form1 = NuevoForm1()
         Grabar(cn, "INSERT INTO t_configfacturas (numdec) VALUES (2)")
-        Grabar(cn, "INSERT INTO t_linVentasMesas (numVenta, precioUd) VALUES (5, 1.25), (5, 2.116), (6, 9)")
-        Assert.Equal(3.37, frm.calcularTotal("5"))
+        Grabar(cn, "INSERT INTO t_linVentasMesas (numVenta, precioUd, unidades) VALUES (5, 1.25, 2), (5, 2.116, 1), (6, 9, 1)")
+        Assert.Equal(4.62, frm.calcularTotal("5"))
     End Sub
 
     ' The rules the jobs rest on.
