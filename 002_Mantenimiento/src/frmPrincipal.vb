@@ -280,15 +280,16 @@ Public Class frmPrincipal
         Dim cadenaConexion As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Configuracion.accdb"
         Dim conexionLocal As New OleDbConnection(cadenaConexion)
         conexionLocal.Open()
-
-        Dim conexLocal As New UtilidadesNet.ConexionNet(conexionLocal)
-        Dim dtDatos As DataTableReader = conexLocal.ConsultaBD_DataTableReader("SELECT * FROM t_bd_backup")
-        If dtDatos.Read Then
-            disco = CStr(dtDatos.Item("disco"))
-            procesador = CStr(dtDatos.Item("procesador"))
-        End If
-
-        conexionLocal.Close()
+        Try
+            Dim conexLocal As New UtilidadesNet.ConexionNet(conexionLocal)
+            Dim dtDatos As DataTableReader = conexLocal.ConsultaBD_DataTableReader("SELECT * FROM t_bd_backup")
+            If dtDatos.Read Then
+                disco = CStr(dtDatos.Item("disco"))
+                procesador = CStr(dtDatos.Item("procesador"))
+            End If
+        Finally
+            conexionLocal.Close()
+        End Try
     End Sub
 
 #End Region

@@ -239,15 +239,18 @@ Public Class frmPrincipalSolver
         cadena = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Application.StartupPath + "\actualizar.mdb"
         conex = New OleDb.OleDbConnection(cadena)
         conex.Open()   'Abrimos conexion 
-        c_Conec = New UtilidadesNet.ConexionNet(conex)
-        DTReader = c_Conec.ConsultaBD_DataTableReader("SELECT * FROM CONEXION")
-        ' Only the first row of CONEXION is used. If the table is empty, disco and procesador stay
-        ' "".
-        If DTReader.Read Then
-            disco = DTReader("RUTA")
-            procesador = DTReader("PROCESADOR")
-        End If
-        conex.Close()   'Cerramos la conexion
+        Try
+            c_Conec = New UtilidadesNet.ConexionNet(conex)
+            DTReader = c_Conec.ConsultaBD_DataTableReader("SELECT * FROM CONEXION")
+            ' Only the first row of CONEXION is used. If the table is empty, disco and procesador stay
+            ' "".
+            If DTReader.Read Then
+                disco = DTReader("RUTA")
+                procesador = DTReader("PROCESADOR")
+            End If
+        Finally
+            conex.Close()   'Cerramos la conexion
+        End Try
     End Sub
 
     Private Sub frmPrincipalSolver_Load(sender As Object, e As EventArgs) Handles MyBase.Load
