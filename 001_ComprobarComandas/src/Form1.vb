@@ -72,9 +72,9 @@ Public Class Form1
     End Sub
 
     Private Sub ActualizarConsultaComandas()
-        Dim r As Integer = _conexionNet.GrabacionBD("Update t_terminales set ConsultarComandas=false")
+        _conexionNet.GrabacionBD("Update t_terminales set ConsultarComandas=false")
         If contadorTiempo >= 15 * 60000 Then
-            Dim r2 As Integer = _conexionNet.GrabacionBD("Update t_terminales set ConsultarComandas=true")
+            _conexionNet.GrabacionBD("Update t_terminales set ConsultarComandas=true")
             contadorTiempo = 0
         Else
             If TieneConexionAInternet() Then
@@ -84,10 +84,6 @@ Public Class Form1
     End Sub
 
     Private Function ObtenerConexionLocal(Optional ByVal forzarConexionLocal As Integer = -1) As OleDbConnection
-        Dim tablas As DataTable = Nothing
-
-        Dim rowsSeleccionados() As DataRow
-        Dim rowTabla As DataRow
         Dim _AuxConexion As OleDbConnection
         Dim _conexionLocal As String
 
@@ -98,24 +94,19 @@ Public Class Form1
             _AuxConexion.Open()
             ObtenerConexionLocal = _AuxConexion
         Catch ex As Exception
-            Dim msgrt As Microsoft.VisualBasic.MsgBoxResult = MsgBox(ex.ToString)
+            MsgBox(ex.ToString)
             ObtenerConexionLocal = Nothing
             Exit Function
         End Try
     End Function
 
     Function EjecutarConsulta(consulta As String) As Boolean
-        Dim resultadoDevolver As Boolean
         EjecutarConsulta = Nothing
         Dim conexionLocal As OleDbConnection = Nothing
         Try
             conexionLocal = ObtenerConexionLocal()
             If conexionLocal.State = ConnectionState.Open Then
-                Dim comando As New OleDbCommand
-                Dim orden As String = ""
-                orden = consulta
-
-                comando = New OleDbCommand(orden, conexionLocal)
+                Dim comando As New OleDbCommand(consulta, conexionLocal)
                 If comando.ExecuteNonQuery > 0 Then
                     EjecutarConsulta = True
 
@@ -126,7 +117,7 @@ Public Class Form1
             conexionLocal.Close()
             conexionLocal = Nothing
         Catch ex As Exception
-            Dim msgrt As Microsoft.VisualBasic.MsgBoxResult = MsgBox(ex.ToString)
+            MsgBox(ex.ToString)
         Finally
             If conexionLocal IsNot Nothing Then conexionLocal.Close()
         End Try
@@ -168,9 +159,9 @@ Public Class Form1
                             If sqls.Length > 1 Then
                                 Dim itemsSql() As String = sqls.Split("|")
                                 For Each iSql In itemsSql
-                                    Dim nRecs As Integer = _conexionNet.GrabacionBD(iSql)
+                                    _conexionNet.GrabacionBD(iSql)
                                 Next
-                                Dim gbr As Boolean = EjecutarConsulta("Delete from t_consultaComandas where tipoAccion='" & tipoAccion & "' and imprimirCocina='" & imprimirCocina & "'")
+                                EjecutarConsulta("Delete from t_consultaComandas where tipoAccion='" & tipoAccion & "' and imprimirCocina='" & imprimirCocina & "'")
                                 ActualizarDetalleFacturaTemp()
                                 ActualizarCabeceraFacturaTemp()
                                 obtenerDatosPedido()
@@ -223,7 +214,7 @@ Public Class Form1
         While _reader.Read()
             Dim impresion As New Imprimir(_conexionNet, _RutaBD, numDecimales)
             impresion.ImprimirTicket(impresora, numCaracteres_ImpTicket, _reader("codigoMesa"), "mesa", "salon", secuenciaCorte, puerto, True)
-            Dim r As Integer = _conexionNet.GrabacionBD("insert into t_ConsultaComandas (sql) VALUES " & "('" & _reader("codigoMesa") & "')")
+            _conexionNet.GrabacionBD("insert into t_ConsultaComandas (sql) VALUES " & "('" & _reader("codigoMesa") & "')")
         End While
         _reader.Close()
     End Sub
@@ -235,7 +226,7 @@ Public Class Form1
         While _reader.Read()
             If Not IsDBNull(_reader("comandaIndividual")) And Not IsDBNull(_reader("comandaBolsaIndividual")) Then
                 Dim impresion As New Imprimir(_conexionNet, _RutaBD, numDecimales)
-                Dim res As String = impresion.imprimirEnvioCocina(numCaracteres_ImpTicket, numVenta, numDecimales, _reader("comandaIndividual"), _reader("comandaBolsaIndividual"), _reader("numeroCocinas"), codMesa, nomMesa, nomSalon, nomEmpleado, False)
+                impresion.imprimirEnvioCocina(numCaracteres_ImpTicket, numVenta, numDecimales, _reader("comandaIndividual"), _reader("comandaBolsaIndividual"), _reader("numeroCocinas"), codMesa, nomMesa, nomSalon, nomEmpleado, False)
             End If
         End While
         _reader.Close()
@@ -271,11 +262,10 @@ Public Class Form1
     End Function
     Public Function ObtenerNomSalonXCodigo(codigo As Long) As String
         ObtenerNomSalonXCodigo = "Salón "
-        Dim _reader As DataTableReader, derv As String
+        Dim _reader As DataTableReader
         _reader = _conexionNet.ConsultaBD_DataTableReader("Select * from t_salones_p_restaurante where codigo=" & codigo)
         If _reader.Read() Then
             If Not IsDBNull(_reader("nombre")) Then
-                derv = _reader("nombre")
                 ObtenerNomSalonXCodigo = _reader("nombre")
             End If
         End If
@@ -291,8 +281,8 @@ Public Class Form1
                 Dim nset As String = "precioUd=" & IIf(IsDBNull(reader("precioUd")), 0, reader("precioUd")) & ","
                 nset = nset & "UNIDADES_CAJAS=" & IIf(IsDBNull(reader("unidades")), 0, reader("unidades")) & ","
                 nset = nset & "PRECIO_CON_IMPUESTO=" & IIf(IsDBNull(reader("importe")), 0, reader("importe")) & ","
-                Dim resultado As Integer = _conexionNet.Update_BD_Local("facturasTemp_Detalle", nset, "", False, "CODVENTA=" & reader("numVenta") & " and codigo='" & reader("codigo") & "'")
-                Dim r As Integer = _conexionNet.GrabacionBD("Update t_linVentasMesas Set envcomanda=Now() where numVenta=" & reader("numVenta") & " and codigo='" & reader("codigo") & "'")
+                _conexionNet.Update_BD_Local("facturasTemp_Detalle", nset, "", False, "CODVENTA=" & reader("numVenta") & " and codigo='" & reader("codigo") & "'")
+                _conexionNet.GrabacionBD("Update t_linVentasMesas Set envcomanda=Now() where numVenta=" & reader("numVenta") & " and codigo='" & reader("codigo") & "'")
             Else
                 Dim _vinsert As String = ""
                 _vinsert = "CODIGO=" & reader("codigo") & ","
@@ -355,8 +345,8 @@ Public Class Form1
                 nset &= "TERMINAR=0,"
                 nset = nset & "CodigoArticulo_Regalo=" & IIf(IsDBNull(reader("REGALO")), "", reader("REGALO")) & ","
 
-                Dim resultado As Integer = _conexionNet.Update_BD_Local("facturasTemp_Cabecera", nset, "", False, "NUMVENTA=" & reader("numventa"))
-                Dim r As Integer = _conexionNet.GrabacionBD("Update t_moviVentas_Detalle Set envcomanda=Now() where numVenta=" & reader("numventa"))
+                _conexionNet.Update_BD_Local("facturasTemp_Cabecera", nset, "", False, "NUMVENTA=" & reader("numventa"))
+                _conexionNet.GrabacionBD("Update t_moviVentas_Detalle Set envcomanda=Now() where numVenta=" & reader("numventa"))
             Else
                 '--- No existe
                 '--- Hacemos insert
@@ -380,7 +370,7 @@ Public Class Form1
                 strinsert = strinsert & "CODIGOARTICULO_REGALO=" & IIf(IsDBNull(reader("REGALO")), "", reader("REGALO")) & ","
 
                 _conexionNet.Insert_BD_Local("facturasTemp_Cabecera", strinsert, "", False, "")
-                Dim r As Integer = _conexionNet.GrabacionBD("Update t_moviVentas_Detalle Set envcomanda=Now() where numVenta=" & reader("numventa"))
+                _conexionNet.GrabacionBD("Update t_moviVentas_Detalle Set envcomanda=Now() where numVenta=" & reader("numventa"))
             End If
             reader2.Close()
         End While
@@ -499,7 +489,7 @@ Public Class Form1
                 procesador = _reader("procesador")
             End If
         Catch ex As Exception
-            Dim msgrt As Microsoft.VisualBasic.MsgBoxResult = MsgBox(ex.ToString)
+            MsgBox(ex.ToString)
         Finally
             cnLectura.Close()
         End Try

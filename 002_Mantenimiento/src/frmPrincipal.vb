@@ -284,8 +284,8 @@ Public Class frmPrincipal
             Dim conexLocal As New UtilidadesNet.ConexionNet(conexionLocal)
             Dim dtDatos As DataTableReader = conexLocal.ConsultaBD_DataTableReader("SELECT * FROM t_bd_backup")
             If dtDatos.Read Then
-                disco = CStr(dtDatos.Item("disco"))
-                procesador = CStr(dtDatos.Item("procesador"))
+                disco = dtDatos.Item("disco")
+                procesador = dtDatos.Item("procesador")
             End If
         Finally
             conexionLocal.Close()
@@ -310,8 +310,8 @@ Public Class frmPrincipal
 
         ' The old size is restored first so CambiarTamaño scales from the baseline to the size the
         ' user chose.
-        Me.Width = CInt(anchoForm)
-        Me.Height = CInt(altoForm)
+        Me.Width = anchoForm
+        Me.Height = altoForm
 
         [ReDim].CambiarTamaño(Me, anchoForm, altoForm, anchoActual, altoActual, True)
 

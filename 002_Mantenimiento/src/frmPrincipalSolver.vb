@@ -173,7 +173,6 @@ Public Class frmPrincipalSolver
     End Sub
 
     Private Sub AbrirBaseDatos()
-        Dim resp As Windows.Forms.DialogResult
         Dim nombreCompleto As String
         Dim openFD As New OpenFileDialog
 
@@ -202,7 +201,7 @@ Public Class frmPrincipalSolver
                     End Try
                 End If
             Catch ex As Exception
-                resp = MessageBox.Show("No se puede abrir Base de Datos" + ex.Message)
+                MessageBox.Show("No se puede abrir Base de Datos" + ex.Message)
             End Try
         Else
 
