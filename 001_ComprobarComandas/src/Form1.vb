@@ -24,8 +24,8 @@ Public Class Form1
     Dim _disco As String
     Dim _procesador As String
 
-    Dim factoresX As Double
-    Dim factoresY As Double
+    Dim anchoForm As Double
+    Dim altoForm As Double
     Dim _idiomaTraduccion As String
     Dim _RutaBD As String
     Dim _nombreBD As String
@@ -251,14 +251,14 @@ Public Class Form1
     End Sub
     Public Function ObtenerNumMesaXCodigo(codigo As Long) As String
         Dim _reader As DataTableReader
-        Dim derv As String = "Mesa "
+        Dim nombreMesa As String = "Mesa "
         _reader = _conexionNet.ConsultaBD_DataTableReader("Select * from t_mesas_p_restaurante where codigo=" & codigo)
         If _reader.Read() Then
             If Not IsDBNull(_reader("mesa")) Then
-                derv = derv & _reader("mesa")
+                nombreMesa = nombreMesa & _reader("mesa")
             End If
         End If
-        Return derv
+        Return nombreMesa
     End Function
     Public Function ObtenerNomSalonXCodigo(codigo As Long) As String
         ObtenerNomSalonXCodigo = "Salón "
@@ -469,9 +469,9 @@ Public Class Form1
     End Sub
 
     Function obtenerNombreBD() As String
-        Dim _nombreBD As String = ""
-        _nombreBD = Split(Path.GetFileName(_conexion.DataSource), ".")(0)
-        Return UCase(_nombreBD)
+        Dim nombre As String = ""
+        nombre = Split(Path.GetFileName(_conexion.DataSource), ".")(0)
+        Return UCase(nombre)
     End Function
     Public Sub ObtenerDisco_Procesador(ByRef disco As String, ByRef procesador As String)
         disco = ""
@@ -496,20 +496,20 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_ResizeBegin(sender As Object, e As EventArgs) Handles MyBase.ResizeBegin
-        factoresX = Me.Width
-        factoresY = Me.Height
+        anchoForm = Me.Width
+        altoForm = Me.Height
     End Sub
 
     Private Sub Form1_ResizeEnd(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd
-        Dim AnchoAnte As Double
-        Dim AltoAnte As Double
-        AnchoAnte = Me.Width
-        AltoAnte = Me.Height
-        Me.Width = factoresX
-        Me.Height = factoresY
-        _Redimensionar.CambiarTamaño(Me, factoresX, factoresY, AnchoAnte, AltoAnte, True)
-        factoresX = Me.Width
-        factoresY = Me.Height
+        Dim anchoActual As Double
+        Dim altoActual As Double
+        anchoActual = Me.Width
+        altoActual = Me.Height
+        Me.Width = anchoForm
+        Me.Height = altoForm
+        _Redimensionar.CambiarTamaño(Me, anchoForm, altoForm, anchoActual, altoActual, True)
+        anchoForm = Me.Width
+        altoForm = Me.Height
     End Sub
 
     Private Sub Form1_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize

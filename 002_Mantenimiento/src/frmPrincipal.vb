@@ -10,8 +10,8 @@ Public Class frmPrincipal
     Dim cn As OleDbConnection
     Dim cnInforme As OleDbConnection
 
-    Dim [ReDim] As UtilidadesNet.RedimensionarNet   ' Variable para Redimensionar
-    Dim Color As UtilidadesNet.ColorearNet   ' Variable para ColorearNet Programa En VarGlobalesNet
+    Dim RedimensionarFormulario As UtilidadesNet.RedimensionarNet   ' Variable para Redimensionar
+    Dim ColorearForm As UtilidadesNet.ColorearNet   ' Variable para ColorearNet Programa En VarGlobalesNet
     Dim Disco As String
     Dim Procesador As String
     Dim anchoForm As Double
@@ -38,9 +38,9 @@ Public Class frmPrincipal
         Procesador = proc
         ' Colour settings are keyed by assembly name plus "_" plus the full type name, so renaming
         ' the class or namespace changes the key.
-        Color = New UtilidadesNet.ColorearNet(cn, Me.Disco, Procesador, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "_" & Me.GetType.ToString)
+        ColorearForm = New UtilidadesNet.ColorearNet(cn, Me.Disco, Procesador, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "_" & Me.GetType.ToString)
 
-        [ReDim] = New UtilidadesNet.RedimensionarNet(cn, Me.Disco, Procesador)
+        RedimensionarFormulario = New UtilidadesNet.RedimensionarNet(cn, Me.Disco, Procesador)
 
         idiomaListFormularios = idiomaTrad
         ' Disco and Procesador are joined with no separator.
@@ -51,9 +51,9 @@ Public Class frmPrincipal
         'Recogemos el Nombre de la BBDD
         nombreBD = obtenerNombreBD()
 
-        ' lanzarPrincipal runs InitializeComponent and uses Color and ReDim, so cn, Color, ReDim
-        ' and nombreBD must all be set before this call. PantallaInicial also reads nombreBD at
-        ' Load.
+        ' lanzarPrincipal runs InitializeComponent and uses ColorearForm and RedimensionarFormulario,
+        ' so cn, ColorearForm, RedimensionarFormulario and nombreBD must all be set before this call.
+        ' PantallaInicial also reads nombreBD at Load.
         lanzarPrincipal()
     End Sub
 
@@ -61,16 +61,16 @@ Public Class frmPrincipal
     Public Sub New()
         MyBase.New()
 
-        ' Disco and Procesador are filled here by reference and must be ready before ReDim and
-        ' Color are built from them.
+        ' Disco and Procesador are filled here by reference and must be ready before
+        ' RedimensionarFormulario and ColorearForm are built from them.
         ObtenerDisco_Procesador(Disco, Procesador)
 
         ConexBD = UtilidadesNet.ConexionNet.AbrirConexion()
 
         cn = ConexBD._conexion
 
-        [ReDim] = New UtilidadesNet.RedimensionarNet(cn, Disco, Procesador)
-        Color = New UtilidadesNet.ColorearNet(cn, Disco, Procesador, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "_" & Me.GetType.ToString)
+        RedimensionarFormulario = New UtilidadesNet.RedimensionarNet(cn, Disco, Procesador)
+        ColorearForm = New UtilidadesNet.ColorearNet(cn, Disco, Procesador, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "_" & Me.GetType.ToString)
 
         procesoEjecutandose = Disco & Procesador
 
@@ -151,7 +151,7 @@ Public Class frmPrincipal
 
         End If
 
-        LineaHorizontal1.ColorLinea = Color.ObtenerColor_Barras
+        LineaHorizontal1.ColorLinea = ColorearForm.ObtenerColor_Barras
 
     End Sub
 
@@ -210,18 +210,18 @@ Public Class frmPrincipal
     Public Sub lanzarPrincipal()
         InitializeComponent()
 
-        Color.ColorearFormulario(Me)
+        ColorearForm.ColorearFormulario(Me)
 
         ' Using the same argument order as ResizeEnd, the form is scaled from its designed size to
         ' the stored dimensions.
-        [ReDim].ObtenerDimensiones(anchoForm, altoForm)
-        [ReDim].CambiarTamaño(Me, Me.Width, Me.Height, anchoForm, altoForm, True)
+        RedimensionarFormulario.ObtenerDimensiones(anchoForm, altoForm)
+        RedimensionarFormulario.CambiarTamaño(Me, Me.Width, Me.Height, anchoForm, altoForm, True)
 
         ' The resulting size becomes the baseline for the next ResizeEnd.
         anchoForm = Me.Width
         altoForm = Me.Height
 
-        ColorLetra = Color.Obtenercolorletra
+        ColorLetra = ColorearForm.Obtenercolorletra
     End Sub
 
     Private Sub TraducirIdioma()
@@ -313,7 +313,7 @@ Public Class frmPrincipal
         Me.Width = anchoForm
         Me.Height = altoForm
 
-        [ReDim].CambiarTamaño(Me, anchoForm, altoForm, anchoActual, altoActual, True)
+        RedimensionarFormulario.CambiarTamaño(Me, anchoForm, altoForm, anchoActual, altoActual, True)
 
         anchoForm = Me.Width
         altoForm = Me.Height
