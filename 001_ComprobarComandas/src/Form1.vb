@@ -161,7 +161,7 @@ Public Class Form1
                                 For Each iSql In itemsSql
                                     _conexionNet.GrabacionBD(iSql)
                                 Next
-                                EjecutarConsulta("Delete from t_consultaComandas where tipoAccion='" & tipoAccion & "' and imprimirCocina='" & imprimirCocina & "'")
+                                EjecutarConsulta("Delete from t_consultaComandas where tipoAccion='" & tipoAccion & "' and imprimirCocina='" & imprimirCocina & "' and Terminal='" & _disco & _procesador & "'")
                                 ActualizarDetalleFacturaTemp()
                                 ActualizarCabeceraFacturaTemp()
                                 obtenerDatosPedido()

@@ -62,10 +62,18 @@ Public Class PruebasComprobarComandas
         ' The server's row names the action; the terminal's row holds its statements.
         Grabar(cn, "INSERT INTO t_consultaComandas (Terminal, tipoAccion, imprimirCocina) VALUES ('SERVIDOR', 'comanda', '1')")
         Grabar(cn, "INSERT INTO t_consultaComandas (Terminal, tipoAccion, imprimirCocina, sql) VALUES (?, 'comanda', '1', ?)", Terminal, "UPDATE t_familia SET zona=7 WHERE codigo=1|INSERT INTO t_zonas (codigo, nombre) VALUES (9, 'Barra')")
+        Grabar(cn, "INSERT INTO t_consultaComandas (Terminal, tipoAccion, imprimirCocina, sql) VALUES ('D2P2', 'comanda', '1', 'INSERT INTO t_zonas (codigo, nombre) VALUES (8, ''Patio'')')")
         Llamar(frm, "ComprobarPedidos")
         Assert.Equal(7L, Leer(cn, "SELECT zona FROM t_familia"))
         Assert.Equal("Barra", Leer(cn, "SELECT nombre FROM t_zonas WHERE codigo=9"))
         Assert.Equal(0L, Leer(cn, "SELECT COUNT(*) FROM t_consultaComandas WHERE Terminal=?", Terminal))
+        ' Another terminal's command stays for that terminal, unapplied.
+        Assert.Equal(1L, Leer(cn, "SELECT COUNT(*) FROM t_consultaComandas WHERE Terminal='D2P2'"))
+        Assert.Equal(0L, Leer(cn, "SELECT COUNT(*) FROM t_zonas WHERE codigo=8"))
+        ' A later command of this terminal is applied at the next call.
+        Grabar(cn, "INSERT INTO t_consultaComandas (Terminal, tipoAccion, imprimirCocina, sql) VALUES (?, 'comanda', '1', 'INSERT INTO t_zonas (codigo, nombre) VALUES (10, ''Comedor'')')", Terminal)
+        Llamar(frm, "ComprobarPedidos")
+        Assert.Equal("Comedor", Leer(cn, "SELECT nombre FROM t_zonas WHERE codigo=10"))
     End Sub
 
     <Fact>
